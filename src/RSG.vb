@@ -1,9 +1,9 @@
 Public Class RSG
     Dim DorririoSudokuGenStructure As DorririoSudokuGenStruct
-    Dim DorririoSudokuGenXMLDoc As ReadWriteXml
+    Dim DorririoSudokuGenXMLDoc As New ReadWriteXml
     Dim FileDocument As String
     Dim ControlLocation As System.Drawing.Point
-    Dim ControlSize As System.Drawing.Point
+    Dim ControlSize As System.Drawing.Point = New System.Drawing.Point(22, 20)
     Dim FoundAt As Integer
     ''' <summary>
     ''' Set while code changes cell text, so that Input_TextChanged ignores the change.
@@ -40,7 +40,6 @@ Public Class RSG
                 Control.TextAlign = HorizontalAlignment.Center
                 Control.Size = New Point(ControlSize.X, ControlSize.Y)
                 Control.Location = New Point(ControlLocation.X + 5, ControlLocation.Y)
-                Control.BringToFront()
                 ' The wider gap after the third and sixth columns marks the 3×3 boxes.
                 If w = 2 Or w = 5 Then
                     ControlLocation.X = ControlLocation.X + (Control.Width + 14)
@@ -50,6 +49,7 @@ Public Class RSG
                 AddHandler Control.MouseHover, AddressOf Input_MouseHover
                 AddHandler Control.TextChanged, AddressOf Input_TextChanged
                 Me.Controls.Add(Control)
+                Control.BringToFront()
             Next
             ' Rows do the same, with 34 instead of 25 pixels after the third and sixth rows.
             If x = 2 Or x = 5 Then
@@ -76,6 +76,10 @@ Public Class RSG
                                 For xx = 0 To 8
                                     For yy = 0 To 8
                                         InputArray(xx, yy).Tag = "123456789"
+                                    Next
+                                Next
+                                For xx = 0 To 8
+                                    For yy = 0 To 8
                                         If InputArray(xx, yy).Text <> "" Then
                                             InputArray(xx, yy).Tag = ""
                                             CellReplacer(xx, yy, InputArray(xx, yy).Text, "")
@@ -195,6 +199,15 @@ Public Class RSG
         SaveFileDialog.ShowDialog()
     End Sub
     Private Sub SaveFileDialog_FileOk(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles SaveFileDialog.FileOk
+        ' Field InputXY carries the text of InputArray(X, Y). The fields are set on a ValueType box,
+        ' which Visual Basic passes as it is, and the box is copied back.
+        Dim Grid As ValueType = DorririoSudokuGenStructure
+        For x = 0 To 8
+            For y = 0 To 8
+                GetType(DorririoSudokuGenStruct).GetField("Input" & x & y).SetValue(Grid, InputArray(x, y).Text)
+            Next
+        Next
+        DorririoSudokuGenStructure = Grid
         DorririoSudokuGenXMLDoc.WriteXmlFile(SaveFileDialog.FileName, DorririoSudokuGenStructure)
     End Sub
     Private Sub LoadToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -203,6 +216,13 @@ Public Class RSG
     Private Sub OpenFileDialog_FileOk(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog.FileOk
         FileDocument = OpenFileDialog.FileName.ToString
         DorririoSudokuGenXMLDoc.ReadXmlFile(FileDocument, DorririoSudokuGenStructure)
+        ' Each digit is set as if typed, so Input_TextChanged strikes it from its peers.
+        ClearBoard()
+        For x = 0 To 8
+            For y = 0 To 8
+                InputArray(x, y).Text = GetType(DorririoSudokuGenStruct).GetField("Input" & x & y).GetValue(DorririoSudokuGenStructure)
+            Next
+        Next
     End Sub
     Private Sub ClearBoardToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearBoardToolStripMenuItem1.Click
         ClearBoard()
@@ -269,9 +289,9 @@ Public Class RSG
         Dim y As Integer
         Dim m As Integer
         ' m counts cells with an empty Tag in the current pass, and 81 ends the loop. y counts
-        ' unfilled-cell visits over all passes and is never reset, so the other exit is taken only
-        ' when it equals 100.
-        Do Until m = 81 Or y = 100
+        ' unfilled-cell visits over all passes and is never reset, so the loop also ends once it
+        ' reaches 100.
+        Do Until m = 81 Or y >= 100
             m = 0
             For x = 0 To 8
                 For w = 0 To 8
