@@ -289,8 +289,8 @@ Public Class RSG
         Dim y As Integer
         Dim m As Integer
         ' m counts cells with an empty Tag in the current pass, and 81 ends the loop. y counts
-        ' unfilled-cell visits over all passes and is never reset, so the loop also ends once it
-        ' reaches 100.
+        ' unfilled-cell visits since the last cell was filled, so the loop also ends once it
+        ' reaches 100: a whole pass has then filled nothing.
         Do Until m = 81 Or y >= 100
             m = 0
             For x = 0 To 8
@@ -302,6 +302,7 @@ Public Class RSG
                         ' candidate.
                         InputArray(x, w).Text = InputArray(x, w).Tag
                         InputArray(x, w).Tag = ""
+                        y = 0
                     End If
                     ' A cell with no digit and no candidates left is also counted here.
                     If InputArray(x, w).Tag = "" Then

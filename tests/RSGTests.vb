@@ -4,6 +4,7 @@
 ''' </summary>
 Public Class RSGTests
     ReadOnly Puzzle() As String = {"008510436", "509006200", "430000009", "780100062", "190000080", "060005104", "850003000", "040027801", "007001940"}
+    ReadOnly SlowPuzzle() As String = {"270500406", "000436208", "000000009", "700004000", "090002000", "000780104", "050900607", "903000000", "600000040"}
     ReadOnly Solution() As String = {"278519436", "519436278", "436278519", "785194362", "194362785", "362785194", "851943627", "943627851", "627851943"}
 
     Private Function NewBoard() As RSG
@@ -160,6 +161,10 @@ Public Class RSGTests
             Form.SolveToolStripMenuItem.PerformClick()
             AssertEmptyBoard(Form)
             TypeBoard(Form, Puzzle)
+            Form.SolveToolStripMenuItem.PerformClick()
+            Assert.Equal(String.Join("", Solution), BoardText(Form))
+            Form.ClearBoardToolStripMenuItem1.PerformClick()
+            TypeBoard(Form, SlowPuzzle)
             Form.SolveToolStripMenuItem.PerformClick()
             Assert.Equal(String.Join("", Solution), BoardText(Form))
         End Using
