@@ -92,8 +92,9 @@ Public Class RSG
                             End If
                         ElseIf FoundAt = 0 And InputArray(x, y).Text <> "" Then
                             ' Bool stops the clearing assignment from re-entering this handler and
-                            ' starting a full rebuild.
-                            Bool = True
+                            ' starting a full rebuild, except in a filled cell (empty Tag) whose digit
+                            ' was overwritten: the rebuild gives the old digit back to its peers.
+                            Bool = InputArray(x, y).Tag <> ""
                             InputArray(x, y).Text = ""
                             Bool = False
                         ElseIf FoundAt > 0 Then

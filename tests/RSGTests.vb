@@ -75,6 +75,11 @@ Public Class RSGTests
             Assert.Equal("", Form.InputArray(4, 0).Text)
             Assert.Equal("", Form.InputArray(5, 8).Text)
             Assert.Equal("", Form.InputArray(0, 0).Text)
+            Form.InputArray(4, 7).Text = "3"
+            Assert.Equal("", Form.InputArray(4, 7).Text)
+            Assert.Equal("123456789", Form.InputArray(4, 0).Tag)
+            Form.InputArray(4, 7).Text = "3"
+            Assert.Equal("3", Form.InputArray(4, 7).Text)
         End Using
     End Sub
 
