@@ -136,7 +136,7 @@ Partial Class RSG
         '
         Me.SaveFileDialog.DefaultExt = "xml"
         Me.SaveFileDialog.Filter = "Xml Files|*.xml|All Files|*.*"
-        Me.SaveFileDialog.InitialDirectory = """C:\users\dorririo\desktop\puzzles\"""
+        Me.SaveFileDialog.InitialDirectory = System.IO.Path.Combine(System.Environment.GetFolderPath(System.Environment.SpecialFolder.DesktopDirectory), "puzzles")
         Me.SaveFileDialog.Title = "Save Sudoku .Xml File"
         '
         'ToolStrip1
