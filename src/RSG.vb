@@ -8,7 +8,7 @@ Public Class RSG
     ''' <summary>
     ''' Set while code changes cell text, so that Input_TextChanged ignores the change.
     ''' </summary>
-    Dim Bool As Boolean
+    Dim SettingText As Boolean
     Dim BoolX As Boolean
     ''' <summary>
     ''' The first index is the row and the second the column. Each Tag holds that cell's remaining
@@ -62,8 +62,8 @@ Public Class RSG
     Private Sub Input_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim y As Integer
 
-        ' Skipped while Bool is set, so changes made by code don't re-run candidate tracking.
-        If Bool = False Then : For x = 0 To 8 : For y = 0 To 8
+        ' Skipped while SettingText is set, so changes made by code don't re-run candidate tracking.
+        If SettingText = False Then : For x = 0 To 8 : For y = 0 To 8
                     If InputArray(x, y).Name = sender.name Then
                         ' FoundAt > 0 means the typed character is still among the cell's
                         ' candidates. Any character outside Tag, letters included, gives 0 and is
@@ -91,12 +91,12 @@ Public Class RSG
                                 CellReplacer(x, y, InputArray(x, y).Text, "")
                             End If
                         ElseIf FoundAt = 0 And InputArray(x, y).Text <> "" Then
-                            ' Bool stops the clearing assignment from re-entering this handler and
-                            ' starting a full rebuild, except in a filled cell (empty Tag) whose digit
-                            ' was overwritten: the rebuild gives the old digit back to its peers.
-                            Bool = InputArray(x, y).Tag <> ""
+                            ' SettingText stops the clearing assignment from re-entering this handler
+                            ' and starting a full rebuild, except in a filled cell (empty Tag) whose
+                            ' digit was overwritten: the rebuild gives the old digit back to its peers.
+                            SettingText = InputArray(x, y).Tag <> ""
                             InputArray(x, y).Text = ""
-                            Bool = False
+                            SettingText = False
                         ElseIf FoundAt > 0 Then
                             ' The digit is accepted: the cell keeps no candidates and the digit is
                             ' struck from its row, column and box.
@@ -237,7 +237,7 @@ Public Class RSG
     Private Sub ClearBoard()
         ' Set so the 81 Text resets don't each trigger a rebuild; Tags are restored directly
         ' instead. The white BackColor also drops Hint highlighting.
-        Bool = True
+        SettingText = True
         For x = 0 To 8
             For y = 0 To 8
                 InputArray(x, y).Text = ""
@@ -245,7 +245,7 @@ Public Class RSG
                 InputArray(x, y).BackColor = Color.White
             Next
         Next
-        Bool = False
+        SettingText = False
     End Sub
     Private Sub NewGame(ByVal Level As String)
         ClearBoard()
