@@ -272,13 +272,13 @@ Public Class RSG
     ''' Cells with exactly one candidate turn red. Filled cells have an empty Tag and turn white.
     ''' </summary>
     Private Sub HintToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HintToolStripMenuItem.Click
-        Dim TempX As Integer
+        Dim CandidateCount As Integer
         For x = 0 To 8
             For y = 0 To 8
-                TempX = Len(InputArray(x, y).Tag)
-                If TempX = 1 Then
+                CandidateCount = Len(InputArray(x, y).Tag)
+                If CandidateCount = 1 Then
                     InputArray(x, y).BackColor = Color.Red
-                ElseIf TempX = 0 Or TempX > 1 Then
+                ElseIf CandidateCount = 0 Or CandidateCount > 1 Then
                     InputArray(x, y).BackColor = Color.White
                 End If
             Next
@@ -286,30 +286,30 @@ Public Class RSG
     End Sub
 
     Private Sub SolveToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SolveToolStripMenuItem.Click
-        Dim TempX As Integer
-        Dim y As Integer
-        Dim m As Integer
-        ' m counts cells with an empty Tag in the current pass, and 81 ends the loop. y counts
-        ' unfilled-cell visits since the last cell was filled, so the loop also ends once it
-        ' reaches 100: a whole pass has then filled nothing.
-        Do Until m = 81 Or y >= 100
-            m = 0
+        Dim CandidateCount As Integer
+        Dim VisitsSinceFill As Integer
+        Dim DoneCount As Integer
+        ' DoneCount counts cells with an empty Tag in the current pass, and 81 ends the loop.
+        ' VisitsSinceFill counts unfilled-cell visits since the last cell was filled, so the loop
+        ' also ends once it reaches 100: a whole pass has then filled nothing.
+        Do Until DoneCount = 81 Or VisitsSinceFill >= 100
+            DoneCount = 0
             For x = 0 To 8
                 For w = 0 To 8
-                    TempX = Len(InputArray(x, w).Tag)
-                    If TempX = 1 Then
+                    CandidateCount = Len(InputArray(x, w).Tag)
+                    If CandidateCount = 1 Then
                         ' Setting Text fires Input_TextChanged, which accepts the digit and
                         ' strikes it from peers. Later cells in the same pass can then drop to one
                         ' candidate.
                         InputArray(x, w).Text = InputArray(x, w).Tag
                         InputArray(x, w).Tag = ""
-                        y = 0
+                        VisitsSinceFill = 0
                     End If
                     ' A cell with no digit and no candidates left is also counted here.
                     If InputArray(x, w).Tag = "" Then
-                        m = m + 1
+                        DoneCount = DoneCount + 1
                     Else
-                        y = y + 1
+                        VisitsSinceFill = VisitsSinceFill + 1
                     End If
 
                 Next
