@@ -20,21 +20,16 @@ Public Class RSG
 
     Private Sub RSG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Control As System.Windows.Forms.TextBox
-        Dim z As Integer = 30
-        Dim v As Integer = 0
-        Dim y As Integer
+        Dim RowTop As Integer = 30
         For x = 0 To 8
-            y = 0
             ControlLocation.X = 0
-            v = v + 1
             For w = 0 To 8
                 Control = New System.Windows.Forms.TextBox
-                ControlLocation.Y = z
-                y = y + 1
+                ControlLocation.Y = RowTop
                 InputArray(x, w) = Control
-                ' v and y are the 1-based row and column, so InputArray(0, 0) is "Input11". The
+                ' The name holds the 1-based row and column, so InputArray(0, 0) is "Input11". The
                 ' handlers find a cell by this name, so names must stay unique.
-                Control.Name = "Input" & v.ToString & y.ToString
+                Control.Name = "Input" & (x + 1) & (w + 1)
                 Control.MaxLength = 1
                 Control.Tag = "123456789"
                 Control.TextAlign = HorizontalAlignment.Center
@@ -53,9 +48,9 @@ Public Class RSG
             Next
             ' Rows do the same, with 34 instead of 25 pixels after the third and sixth rows.
             If x = 2 Or x = 5 Then
-                z = z + 34
+                RowTop = RowTop + 34
             Else
-                z = z + 25
+                RowTop = RowTop + 25
             End If
         Next
     End Sub
