@@ -3,7 +3,7 @@ Public Class RSG
     Dim DorririoSudokuGenXMLDoc As New ReadWriteXml
     Dim FileDocument As String
     Dim ControlLocation As System.Drawing.Point
-    Dim ControlSize As System.Drawing.Point = New System.Drawing.Point(22, 20)
+    Dim ControlSize As System.Drawing.Size = New System.Drawing.Size(22, 20)
     Dim FoundAt As Integer
     ''' <summary>
     ''' Set while code changes cell text, so that Input_TextChanged ignores the change.
@@ -33,7 +33,7 @@ Public Class RSG
                 Control.MaxLength = 1
                 Control.Tag = "123456789"
                 Control.TextAlign = HorizontalAlignment.Center
-                Control.Size = New Point(ControlSize.X, ControlSize.Y)
+                Control.Size = ControlSize
                 Control.Location = New Point(ControlLocation.X + 5, ControlLocation.Y)
                 ' The wider gap after the third and sixth columns marks the 3×3 boxes.
                 If w = 2 Or w = 5 Then
@@ -63,7 +63,7 @@ Public Class RSG
                         ' FoundAt > 0 means the typed character is still among the cell's
                         ' candidates. Any character outside Tag, letters included, gives 0 and is
                         ' rejected below.
-                        FoundAt = 0 : FoundAt = InStr(InputArray(x, y).Tag, InputArray(x, y).Text, CompareMethod.Text) 'Check earlier for repeats.
+                        FoundAt = InStr(InputArray(x, y).Tag, InputArray(x, y).Text, CompareMethod.Text) 'Check earlier for repeats.
                         ' Clearing a filled cell, whose Tag is empty, gets 0 from InStr and lands
                         ' here, so every Tag is rebuilt from the digits still on the board.
                         If FoundAt = 0 And InputArray(x, y).Text = "" Then 'If 'FoundAt' is zero, meaning no repeat & Text = empty, reset.
@@ -210,7 +210,7 @@ Public Class RSG
         OpenFileDialog.ShowDialog()
     End Sub
     Private Sub OpenFileDialog_FileOk(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog.FileOk
-        FileDocument = OpenFileDialog.FileName.ToString
+        FileDocument = OpenFileDialog.FileName
         DorririoSudokuGenXMLDoc.ReadXmlFile(FileDocument, DorririoSudokuGenStructure)
         ' Each digit is set as if typed, so Input_TextChanged strikes it from its peers.
         ClearBoard()
